@@ -124,6 +124,7 @@ Partial Public Class Form1
         '
         'fontsizes
         '
+        Me.fontsizes.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.fontsizes.Location = New System.Drawing.Point(440, 136)
         Me.fontsizes.Name = "fontsizes"
         Me.fontsizes.Size = New System.Drawing.Size(88, 21)

@@ -37,7 +37,10 @@ Partial Public Class Form1
             ' SelectedItem holds a string such as "12"; CType turns it into the point size.
             Dim size As Single = CType(fontsizes.SelectedItem, Single)
             fy = New System.Drawing.Font("AZTW", size, Drawing.FontStyle.Regular)
+            Dim old As System.Drawing.Font = barcode1.Font
             barcode1.Font = fy
+            ' The box may keep its old font when the new one is equal; dispose the one it does not hold.
+            If barcode1.Font Is fy Then old.Dispose() Else fy.Dispose()
         End If
 
         barcode1.Text = Dmfnet1.Barcode
@@ -66,7 +69,6 @@ Partial Public Class Form1
 
     Private Sub print_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print_button.Click
         Try
-            AddHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
             PrintDocument1.Print()
         Catch ex As Exception
             MessageBox.Show("An error occurred while printing", ex.ToString())
@@ -89,6 +91,8 @@ Partial Public Class Form1
         e.Graphics.PageUnit = GraphicsUnit.Document
 
         e.Graphics.DrawString(printstring, myFont, br, 100, 300)
+        myFont.Dispose()
+        br.Dispose()
         e.HasMorePages = False
     End Sub
 
