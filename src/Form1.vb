@@ -33,14 +33,14 @@ Partial Public Class Form1
         ' The encoder reads its input from Caption, so this must be set before Barcode is read.
         Dmfnet1.Caption() = data1.Text
         If bUpdate Then
-            Dim fy As System.Drawing.Font
+            Dim barcodeFont As System.Drawing.Font
             ' SelectedItem holds a string such as "12"; CType turns it into the point size.
             Dim size As Single = CType(fontsizes.SelectedItem, Single)
-            fy = New System.Drawing.Font("AZTW", size, Drawing.FontStyle.Regular)
-            Dim old As System.Drawing.Font = barcode1.Font
-            barcode1.Font = fy
+            barcodeFont = New System.Drawing.Font("AZTW", size, Drawing.FontStyle.Regular)
+            Dim oldFont As System.Drawing.Font = barcode1.Font
+            barcode1.Font = barcodeFont
             ' The box may keep its old font when the new one is equal; dispose the one it does not hold.
-            If barcode1.Font Is fy Then old.Dispose() Else fy.Dispose()
+            If barcode1.Font Is barcodeFont Then oldFont.Dispose() Else barcodeFont.Dispose()
         End If
 
         barcode1.Text = Dmfnet1.Barcode
