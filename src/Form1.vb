@@ -31,12 +31,11 @@ Partial Public Class Form1
 
     Private Sub doBarcode()
         ' The encoder reads its input from Caption, so this must be set before Barcode is read.
-        Dmfnet1.Caption() = data1.Text
+        Dmfnet1.Caption = data1.Text
         If bUpdate Then
             Dim barcodeFont As System.Drawing.Font
             ' SelectedItem holds a string such as "12"; CType turns it into the point size.
-            Dim size As Single = CType(fontsizes.SelectedItem, Single)
-            barcodeFont = New System.Drawing.Font("AZTW", size, Drawing.FontStyle.Regular)
+            barcodeFont = New System.Drawing.Font("AZTW", CType(fontsizes.SelectedItem, Single), Drawing.FontStyle.Regular)
             Dim oldFont As System.Drawing.Font = barcode1.Font
             barcode1.Font = barcodeFont
             ' The box may keep its old font when the new one is equal; dispose the one it does not hold.
@@ -84,13 +83,11 @@ Partial Public Class Form1
         Dim br As Brush
         br = New SolidBrush(Color.Black)
 
-        ' Read string from the text box into a string
-        Dim printstring As String = barcode1.Text
         ' Document units are 1/300 inch, so the barcode is drawn 1/3 inch from the left and 1 inch
         ' from the top of the page.
         e.Graphics.PageUnit = GraphicsUnit.Document
 
-        e.Graphics.DrawString(printstring, myFont, br, 100, 300)
+        e.Graphics.DrawString(barcode1.Text, myFont, br, 100, 300)
         myFont.Dispose()
         br.Dispose()
         e.HasMorePages = False
@@ -106,8 +103,6 @@ Partial Public Class Form1
 
     Private Sub ButtonDecoder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDecoder.Click
         textout.Text = Dmfnet1.BarDecode(barcode1.Text)
-        Exit Sub
-
     End Sub
 
 End Class
